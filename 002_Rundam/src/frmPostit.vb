@@ -384,6 +384,32 @@ Partial Public Class frmPostit
     End Sub
 
 
+    ' マウスダウン位置を保持(移動・リサイズの基点)
+    Private Sub frmPostit_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pbxPITop.MouseDown
+        m_pointMouse = New Point(e.X, e.Y)
+    End Sub
+
+    ' 右枠ドラッグで幅変更(枠はドラッグ中動かないので、押した位置からの移動量を幅に反映)
+    Private Sub BorderRH_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        If (e.Button And MouseButtons.Left) = MouseButtons.Left Then
+            Me.Width = pbxPIRight.Right + e.X - m_pointMouse.X
+        End If
+    End Sub
+
+    ' 下枠ドラッグで高さ変更
+    Private Sub BorderVB_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        If (e.Button And MouseButtons.Left) = MouseButtons.Left Then
+            Me.Height = pbxPIBottom.Bottom + e.Y - m_pointMouse.Y
+        End If
+    End Sub
+
+    ' 右下角ドラッグで幅・高さ変更
+    Private Sub BorderRB_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        If (e.Button And MouseButtons.Left) = MouseButtons.Left Then
+            Me.Size = New Size(pbxPIRightBottom.Right + e.X - m_pointMouse.X, pbxPIRightBottom.Bottom + e.Y - m_pointMouse.Y)
+        End If
+    End Sub
+
     ''' <summary>
     ''' After a resize drag the border pieces are laid out again for the new size.
     ''' </summary>

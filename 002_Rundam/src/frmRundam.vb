@@ -64,6 +64,12 @@ Public Class frmRundam
 
     Private Sub frmRundam_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
         'フォーム表示時の処理...
+        ' Mono raises Shown inside Show(), before frmRundamBase.init has loaded the notes; the check
+        ' then waits for the message loop, where Windows raises it.
+        If m_frmRundamBase.xmlDocPostit Is Nothing Then
+            Me.BeginInvoke(New EventHandler(AddressOf frmRundam_Shown), sender, e)
+            Return
+        End If
         '付箋処理の初期化
         With m_frmRundamBase.xmlDocPostit.DocumentElement
             ' If notes already exist, the settings window is hidden on first show.

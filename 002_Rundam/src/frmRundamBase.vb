@@ -141,6 +141,8 @@ Public Class frmRundamBase
             My.Settings.Window_Height = .Height
             My.Settings.Window_Width = .Width
         End With
+        My.Settings.Icon_Left = m_frmIcon.Left
+        My.Settings.Icon_Top = m_frmIcon.Top
 
         My.Settings.Save()
 
@@ -164,6 +166,11 @@ Public Class frmRundamBase
         ' The launcher must exist before init, which reads and writes its controls.
         m_frmRundam.Show(Me)
         init()
+
+        'アイコンウィンドウ作成
+        m_frmIcon = New frmRundamIcon()
+        m_frmIcon.frmRundam = m_frmRundam
+        m_frmIcon.Show(Me)
     End Sub
 
     Private Sub frmRundamBase_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Shown
@@ -277,46 +284,46 @@ Public Class frmRundamBase
 
         'スタンダード版
         elm = root.ChildNodes(0)
-        elm.Attributes.Item("Head").Value = "F8F8AA"
-        elm.Attributes.Item("Body").Value = "FDFDC4"
-        elm.Attributes.Item("Font").Value = "000000"
+        elm.Attributes("Head").Value = "F8F8AA"
+        elm.Attributes("Body").Value = "FDFDC4"
+        elm.Attributes("Font").Value = "000000"
 
         elm = root.ChildNodes(1)
-        elm.Attributes.Item("Head").Value = "F8F8AA"
-        elm.Attributes.Item("Body").Value = "FDFDC4"
-        elm.Attributes.Item("Font").Value = "000000"
+        elm.Attributes("Head").Value = "F8F8AA"
+        elm.Attributes("Body").Value = "FDFDC4"
+        elm.Attributes("Font").Value = "000000"
 
         elm = root.ChildNodes(2)
-        elm.Attributes.Item("Head").Value = "C9ECF8"
-        elm.Attributes.Item("Body").Value = "D5F0FA"
-        elm.Attributes.Item("Font").Value = "000000"
+        elm.Attributes("Head").Value = "C9ECF8"
+        elm.Attributes("Body").Value = "D5F0FA"
+        elm.Attributes("Font").Value = "000000"
 
         elm = root.ChildNodes(3)
-        elm.Attributes.Item("Head").Value = "C5F7C1"
-        elm.Attributes.Item("Body").Value = "D0FDCA"
-        elm.Attributes.Item("Font").Value = "000000"
+        elm.Attributes("Head").Value = "C5F7C1"
+        elm.Attributes("Body").Value = "D0FDCA"
+        elm.Attributes("Font").Value = "000000"
 
         elm = root.ChildNodes(4)
-        elm.Attributes.Item("Head").Value = "F5C8F5"
-        elm.Attributes.Item("Font").Value = "000000"
-        elm.Attributes.Item("Body").Value = "F5D1F5"
+        elm.Attributes("Head").Value = "F5C8F5"
+        elm.Attributes("Font").Value = "000000"
+        elm.Attributes("Body").Value = "F5D1F5"
 
         elm = root.ChildNodes(5)
-        elm.Attributes.Item("Head").Value = "D4CDF3"
-        elm.Attributes.Item("Body").Value = "DCD7FE"
-        elm.Attributes.Item("Font").Value = "000000"
+        elm.Attributes("Head").Value = "D4CDF3"
+        elm.Attributes("Body").Value = "DCD7FE"
+        elm.Attributes("Font").Value = "000000"
 
         elm = root.ChildNodes(6)
-        elm.Attributes.Item("Head").Value = "EBEBEB"
-        elm.Attributes.Item("Body").Value = "FCFCFC"
-        elm.Attributes.Item("Font").Value = "000000"
+        elm.Attributes("Head").Value = "EBEBEB"
+        elm.Attributes("Body").Value = "FCFCFC"
+        elm.Attributes("Font").Value = "000000"
 
         elm = root.ChildNodes(7)
-        elm.Attributes.Item("Value").Value = "FF0000"
+        elm.Attributes("Value").Value = "FF0000"
         elm = root.ChildNodes(8)
-        elm.Attributes.Item("Value").Value = "3399FF"
+        elm.Attributes("Value").Value = "3399FF"
         elm = root.ChildNodes(9)
-        elm.Attributes.Item("Value").Value = "FFFF00"
+        elm.Attributes("Value").Value = "FFFF00"
     End Sub
 
     Public Function InitPostit(ByVal strCategory As String) As Boolean
@@ -713,32 +720,32 @@ Con5:
                 xmlElm.Attributes.Append(xmlAttr)
             End If
 
-            xmlElm.Attributes.Item("GUID").Value = frm.GUID
-            xmlElm.Attributes.Item("Type").Value = frm.DisplayTop
-            xmlElm.Attributes.Item("Text").Value = frm.rtbText.Text
-            xmlElm.Attributes.Item("Top").Value = frm.Top
-            xmlElm.Attributes.Item("Left").Value = frm.Left
-            xmlElm.Attributes.Item("Width").Value = frm.Width
-            xmlElm.Attributes.Item("Height").Value = frm.Height
-            xmlElm.Attributes.Item("ColorHead").Value = CommonFunc.ColorToHex(frm.BackColor)
-            xmlElm.Attributes.Item("ColorBody").Value = CommonFunc.ColorToHex(frm.rtbText.BackColor)
-            xmlElm.Attributes.Item("ColorFont").Value = CommonFunc.ColorToHex(frm.rtbText.ForeColor)
-            xmlElm.Attributes.Item("OutlineType").Value = frm.OutlienType
+            xmlElm.Attributes("GUID").Value = frm.GUID
+            xmlElm.Attributes("Type").Value = frm.DisplayTop
+            xmlElm.Attributes("Text").Value = frm.rtbText.Text
+            xmlElm.Attributes("Top").Value = frm.Top
+            xmlElm.Attributes("Left").Value = frm.Left
+            xmlElm.Attributes("Width").Value = frm.Width
+            xmlElm.Attributes("Height").Value = frm.Height
+            xmlElm.Attributes("ColorHead").Value = CommonFunc.ColorToHex(frm.BackColor)
+            xmlElm.Attributes("ColorBody").Value = CommonFunc.ColorToHex(frm.rtbText.BackColor)
+            xmlElm.Attributes("ColorFont").Value = CommonFunc.ColorToHex(frm.rtbText.ForeColor)
+            xmlElm.Attributes("OutlineType").Value = frm.OutlienType
 
             If frm.Transparent Then
-                xmlElm.Attributes.Item("Transparent").Value = "True"
+                xmlElm.Attributes("Transparent").Value = "True"
             Else
-                xmlElm.Attributes.Item("Transparent").Value = "False"
+                xmlElm.Attributes("Transparent").Value = "False"
             End If
 
             ' Only LargeIcon and Tile are kept; any other view is stored as ICON.
             Select Case frm.lvLauncher.View
                 Case View.LargeIcon
-                    xmlElm.Attributes.Item("LauncherView").Value = LauncherView.ICON
+                    xmlElm.Attributes("LauncherView").Value = LauncherView.ICON
                 Case View.Tile
-                    xmlElm.Attributes.Item("LauncherView").Value = LauncherView.TILE
+                    xmlElm.Attributes("LauncherView").Value = LauncherView.TILE
                 Case Else
-                    xmlElm.Attributes.Item("LauncherView").Value = LauncherView.ICON
+                    xmlElm.Attributes("LauncherView").Value = LauncherView.ICON
             End Select
 
             ' A note with no picture writes nothing, so an image file saved earlier for this GUID
@@ -756,9 +763,9 @@ Con5:
         ' Only colour entry 0 is refreshed, from the launcher's pickers; entries 1 to 9 are
         ' written back as loaded or defaulted.
         xmlElm = root.ChildNodes(0)
-        xmlElm.Attributes.Item("Head").Value = CommonFunc.ColorToHex(m_frmRundam.pbxPostitHeader.BackColor)
-        xmlElm.Attributes.Item("Body").Value = CommonFunc.ColorToHex(m_frmRundam.pbxPostitBody.BackColor)
-        xmlElm.Attributes.Item("Font").Value = CommonFunc.ColorToHex(m_frmRundam.ckbxPostitFontColor.ForeColor)
+        xmlElm.Attributes("Head").Value = CommonFunc.ColorToHex(m_frmRundam.pbxPostitHeader.BackColor)
+        xmlElm.Attributes("Body").Value = CommonFunc.ColorToHex(m_frmRundam.pbxPostitBody.BackColor)
+        xmlElm.Attributes("Font").Value = CommonFunc.ColorToHex(m_frmRundam.ckbxPostitFontColor.ForeColor)
         m_xmlDocPostitColor.Save(strFileName)
 
         Return True

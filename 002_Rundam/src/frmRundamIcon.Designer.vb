@@ -134,7 +134,7 @@ Partial Class frmRundamIcon
         Me.Controls.Add(Me.pbxIcon)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
         Me.Name = "frmRundamIcon"
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.Text = "frmBPFrameIcon"
         CType(Me.pbxIcon, System.ComponentModel.ISupportInitialize).EndInit()
         Me.cmsIcon.ResumeLayout(False)

@@ -59,6 +59,11 @@ Public Class frmRundamIcon
         End If
         Me.Focus()
     End Sub
+    ' マウスボタンを押した(New で AddHandler 済み)
+    Private Sub pbxIcon_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        m_pointMouse = New Point(e.X, e.Y)
+        m_bIsMouseDownRight = (e.Button = Windows.Forms.MouseButtons.Right)
+    End Sub
     ' マウスクリックを離した
     Private Sub pbxIcon_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pbxIcon.MouseUp
         ' Only a release that follows a flagged right press opens the menu. Clearing the flag

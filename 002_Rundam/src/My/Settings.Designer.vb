@@ -235,6 +235,15 @@ Namespace My
                 Me("HotKey") = value
             End Set
         End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://www.vendor.example")>  _
+        Public ReadOnly Property WebServer() As String
+            Get
+                Return CType(Me("WebServer"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 
