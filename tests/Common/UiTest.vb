@@ -1,11 +1,13 @@
 ''' <summary>
 ''' Helpers shared by the tests: raising a control's protected events, pumping messages,
-''' answering modal message boxes and driving the X pointer with xdotool.
+''' answering modal message and input boxes and driving the X pointer with xdotool.
 ''' </summary>
 Public Class UiTest
 
     ''' <summary>Texts of the message boxes answered by Answer, in order.</summary>
     Public Shared Messages As New List(Of String)
+    ''' <summary>What Answer types into an input box.</summary>
+    Public Shared InputText As String = ""
 
     ''' <summary>Calls the protected OnXxx(e) of a control, as a real event would.</summary>
     Public Shared Sub Raise(ByVal target As Object, ByVal strMethod As String, ByVal e As EventArgs)
@@ -61,6 +63,13 @@ Public Class UiTest
                                          Dim fi As Reflection.FieldInfo = frm.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
                                          Messages.Add(CStr(fi.GetValue(frm)))
                                          frm.DialogResult = result
+                                         Exit For
+                                     ElseIf frm.GetType() Is GetType(Form) AndAlso frm.Visible AndAlso frm.AcceptButton IsNot Nothing Then
+                                         ' VB's InputBox: typed InputText, then OK.
+                                         For Each ctl As Control In frm.Controls
+                                             If TypeOf ctl Is TextBox Then ctl.Text = InputText
+                                         Next
+                                         CType(frm.AcceptButton, Button).PerformClick()
                                          Exit For
                                      End If
                                  Next

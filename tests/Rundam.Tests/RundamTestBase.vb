@@ -5,6 +5,8 @@
 Public MustInherit Class RundamTestBase
 
     Protected m_strConfigHome As String
+    ' My.Settings' user.config goes under XDG_DATA_HOME: one folder of its own for this test run.
+    Private Shared ReadOnly s_strDataHome As String = SetDataHome()
     Protected m_frmBase As frmRundamBase
 
     <SetUp>
@@ -24,6 +26,12 @@ Public MustInherit Class RundamTestBase
         Next
         UiTest.Pump(50)
     End Sub
+
+    Private Shared Function SetDataHome() As String
+        Dim strDir As String = UiTest.NewTempFolder()
+        Environment.SetEnvironmentVariable("XDG_DATA_HOME", strDir)
+        Return strDir
+    End Function
 
     Protected Sub StartRundam()
         m_frmBase = New frmRundamBase
