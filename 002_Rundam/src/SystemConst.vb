@@ -18,6 +18,14 @@ Friend Class SystemConst
     ''' アップグレード記録ファイル(GetAppPathの後ろに連結する)
     ''' </summary>
     Public Const UPGRADE_FILE As String = "\Upgrade.dat"
+    ''' <summary>
+    ''' カタログファイル(GetAppPathの後ろに連結する)
+    ''' </summary>
+    Public Const CATALOG_FILE As String = "\Catalog.xml"
+    ''' <summary>
+    ''' 商品データファイル(GetAppPathの後ろに連結する)
+    ''' </summary>
+    Public Const DATA_FILE As String = "\GoodsData.xml"
 
     ''' <summary>
     ''' ヘルプページ

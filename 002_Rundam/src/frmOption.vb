@@ -79,6 +79,8 @@ Public Class frmOption
         If System.IO.Directory.Exists(strFolder) = False Then
             System.IO.Directory.CreateDirectory(strFolder)
         End If
+        m_strCatalogFile = strFolder & SystemConst.CATALOG_FILE
+        m_strDataFile = strFolder & SystemConst.DATA_FILE
 
         cbbxMainCategory.DisplayMember = "Text"
         cbbxMainCategory.ValueMember = "Value"

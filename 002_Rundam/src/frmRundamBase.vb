@@ -855,4 +855,16 @@ Con5:
         frmAbout.Dispose()
     End Sub
 
+    'オプションダイアログを開く(同じダイアログを使い回すので、前回選んだカテゴリが残る)
+    Dim m_frmOption As frmOption
+    Public Sub ShowOption()
+        If m_frmOption Is Nothing Then
+            m_frmOption = New frmOption
+        End If
+        If m_frmOption.ShowDialog(Me) = DialogResult.OK Then
+            My.Settings.General_MostFront = m_frmOption.ckbxMostFront.Checked
+            m_frmRundam.Init()
+        End If
+    End Sub
+
 End Class

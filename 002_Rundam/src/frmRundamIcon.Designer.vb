@@ -36,6 +36,7 @@ Partial Class frmRundamIcon
         Me.tsmiIconCamera = New System.Windows.Forms.ToolStripMenuItem()
         Me.tsmiIconCalo = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator2 = New System.Windows.Forms.ToolStripSeparator()
+        Me.tsmiIconOption = New System.Windows.Forms.ToolStripMenuItem()
         Me.tsmiAbout = New System.Windows.Forms.ToolStripMenuItem()
         Me.tsmiIconEnd = New System.Windows.Forms.ToolStripMenuItem()
         CType(Me.pbxIcon, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -53,9 +54,9 @@ Partial Class frmRundamIcon
         '
         'cmsIcon
         '
-        Me.cmsIcon.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmiMakeNewPostit, Me.ToolStripSeparator3, Me.tsmiIconHidePostitAll, Me.tsmiIconSettings, Me.tsmiSelectAttribute, Me.ToolStripSeparator1, Me.tsmiIconSpoit, Me.tsmiIconCamera, Me.tsmiIconCalo, Me.ToolStripSeparator2, Me.tsmiAbout, Me.tsmiIconEnd})
+        Me.cmsIcon.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmiMakeNewPostit, Me.ToolStripSeparator3, Me.tsmiIconHidePostitAll, Me.tsmiIconSettings, Me.tsmiSelectAttribute, Me.ToolStripSeparator1, Me.tsmiIconSpoit, Me.tsmiIconCamera, Me.tsmiIconCalo, Me.ToolStripSeparator2, Me.tsmiIconOption, Me.tsmiAbout, Me.tsmiIconEnd})
         Me.cmsIcon.Name = "cmsIcon"
-        Me.cmsIcon.Size = New System.Drawing.Size(166, 220)
+        Me.cmsIcon.Size = New System.Drawing.Size(166, 242)
         '
         'tsmiMakeNewPostit
         '
@@ -114,6 +115,12 @@ Partial Class frmRundamIcon
         Me.ToolStripSeparator2.Name = "ToolStripSeparator2"
         Me.ToolStripSeparator2.Size = New System.Drawing.Size(162, 6)
         '
+        'tsmiIconOption
+        '
+        Me.tsmiIconOption.Name = "tsmiIconOption"
+        Me.tsmiIconOption.Size = New System.Drawing.Size(165, 22)
+        Me.tsmiIconOption.Text = "オプション"
+        '
         'tsmiAbout
         '
         Me.tsmiAbout.Name = "tsmiAbout"
@@ -153,6 +160,7 @@ Partial Class frmRundamIcon
     Friend WithEvents tsmiMakeNewPostit As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents tsmiAbout As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiIconOption As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents tsmiSelectAttribute As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents tsmiIconCalo As System.Windows.Forms.ToolStripMenuItem
 End Class

@@ -150,6 +150,10 @@ Public Class frmRundamIcon
     Private Sub tsmiAbout_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmiAbout.Click
         m_frmRundamBase.ShowAbout()
     End Sub
+    ' オプション
+    Private Sub tsmiIconOption_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiIconOption.Click
+        m_frmRundamBase.ShowOption()
+    End Sub
     ' Rundam終了
     Private Sub tsmiIconEnd_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmiIconEnd.Click
         ' Closing the owner also closes this owned icon form.
