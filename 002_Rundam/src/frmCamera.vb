@@ -40,11 +40,18 @@ Public Class frmCamera
 
         'ImageオブジェクトのGraphicsオブジェクトを生成する
         Dim g As Graphics = Graphics.FromImage(bmpArea)
+        ' Mono/X11 ignores TransparencyKey, so the window is hidden while the screen under it is
+        ' copied, with time for the windows below to repaint
+        Me.Hide()
+        Application.DoEvents()
+        Threading.Thread.Sleep(100)
+        Application.DoEvents()
         'Graphicsオブジェクトに画像をコピーする
         g.CopyFromScreen(clientTopLeft,
                 New Point(0, 0),
                 bmpArea.Size
             )
+        Me.Show()
         'リソースを解放する
         g.Dispose()
 

@@ -793,7 +793,11 @@ Con5:
         Try
             Dim bmp As Bitmap
             bmp = New Bitmap(frm.pbxPicture.Image)
-            bmp.Save(strFilePath)
+            ' Through a FileStream: Mono's Bitmap.Save(path) doesn't honour MONO_IOMAP. PNG data, as
+            ' Save(path) writes for a new Bitmap.
+            Using fs As New IO.FileStream(strFilePath, IO.FileMode.Create)
+                bmp.Save(fs, Imaging.ImageFormat.Png)
+            End Using
         Catch ex As Exception
         End Try
 
