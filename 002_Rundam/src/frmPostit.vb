@@ -435,9 +435,9 @@ Partial Public Class frmPostit
         Dim strFileName As String
 
         If m_nDisplayTop = PostitType.POSTIT_TEXT Then
-            rtbText.SelectionStart = rtbText.Text.Length
-
             For Each strFileName In FilesToJoin
+                ' Mono leaves the caret inside a multi-line insertion, so each line goes to the end
+                rtbText.SelectionStart = rtbText.Text.Length
                 rtbText.SelectedText = "file://" & strFileName & vbCrLf
             Next
         End If
@@ -637,18 +637,16 @@ Partial Public Class frmPostit
         SetPostitIcon(tsmiPIColorFromCustom, m_frmRundam.pbxPostitBody.BackColor)
 
         ' 透過
-        If m_bTransparent Then
-            ' SetTransparent uses the body colour as TransparencyKey, so recolouring is blocked
-            ' while transparent.
-            tsmiPIColor1.Enabled = False
-            tsmiPIColor2.Enabled = False
-            tsmiPIColor3.Enabled = False
-            tsmiPIColor4.Enabled = False
-            tsmiPIColor5.Enabled = False
-            tsmiPIColor6.Enabled = False
-            tsmiPIColorFromCustom.Enabled = False
-            tsmiPIColorToCustom.Enabled = False
-        End If
+        ' SetTransparent uses the body colour as TransparencyKey, so recolouring is blocked
+        ' while transparent.
+        tsmiPIColor1.Enabled = Not m_bTransparent
+        tsmiPIColor2.Enabled = Not m_bTransparent
+        tsmiPIColor3.Enabled = Not m_bTransparent
+        tsmiPIColor4.Enabled = Not m_bTransparent
+        tsmiPIColor5.Enabled = Not m_bTransparent
+        tsmiPIColor6.Enabled = Not m_bTransparent
+        tsmiPIColorFromCustom.Enabled = Not m_bTransparent
+        tsmiPIColorToCustom.Enabled = Not m_bTransparent
 
         ' 属性
         tsmiSelectAttribute.DropDownItems.Clear()
@@ -707,7 +705,8 @@ Partial Public Class frmPostit
         If Clipboard.ContainsText() Then
             Dim str As String = Clipboard.GetText()
             If rtbText.SelectedText.Length > 0 Then
-                rtbText.SelectedText() = String.Empty
+                ' Setting SelectedText replaces the selection; emptying it first leaves Mono's caret
+                ' at its old end.
                 rtbText.SelectedText = str
             Else
                 rtbText.SelectedText = str
@@ -889,7 +888,8 @@ Partial Public Class frmPostit
         Dim strSystemDirectory As String = System.Environment.GetFolderPath(System.Environment.SpecialFolder.System)
         ' This is the parent of the system folder, where notepad.exe is looked for. For example,
         ' C:\Windows\System32 gives C:\Windows.
-        Dim strProgramDirectory As String = strSystemDirectory.Substring(0, strSystemDirectory.LastIndexOf("\"))
+        ' Mono gives no system folder (""), which leaves no parent.
+        Dim strProgramDirectory As String = strSystemDirectory.Substring(0, Math.Max(0, strSystemDirectory.LastIndexOf("\")))
 
         ' RegistLauncher silently skips any program that does not exist.
         If m_frmRundam.ckbxNotePad.Checked = True Then
@@ -933,7 +933,7 @@ Partial Public Class frmPostit
         Dim strArguments As String = """" + strProgramPath + "\" + SystemConst.POSTIT_FILE + """ """ + m_GUID + """"
 
         ' Caloプロセス起動
-        ProcessLaunch(Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location) & "\Calo.exe", strArguments, AddressOf proc_CalotExited)
+        ProcessLaunch(Path.Combine(Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location), "Calo.exe"), strArguments, AddressOf proc_CalotExited)
 
     End Sub
 
@@ -1246,7 +1246,7 @@ Partial Public Class frmPostit
                     ' The grade limit is checked before each file, so files registered earlier in
                     ' the same drop stay registered.
                     If m_frmRundamBase.Grade = SystemConst.GRADE_STANDARD Then
-                        If lvLauncher.Items.Count > SystemConst.GRADE_LIMIT_LAUNCHER_ICONS Then
+                        If lvLauncher.Items.Count >= SystemConst.GRADE_LIMIT_LAUNCHER_ICONS Then
                             MsgBox("このグレードで登録できるアイコン数は" & SystemConst.GRADE_LIMIT_LAUNCHER_ICONS & "までです。", MsgBoxStyle.Critical, "エラー")
                             Exit For
                         End If
