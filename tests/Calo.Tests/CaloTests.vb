@@ -43,12 +43,6 @@ Public Class CaloTests
         If Not m_frm.IsDisposed Then m_frm.Close()
     End Sub
 
-    Private Function NewFile(ByVal strName As String) As String
-        Dim strPath As String = Path.Combine(m_strDir, strName)
-        File.WriteAllText(strPath, strName)
-        Return strPath
-    End Function
-
     Private Function Texts() As String
         Dim lst As New List(Of String)
         For Each lvItem As ListViewItem In m_frm.lvLauncher.Items
@@ -74,7 +68,7 @@ Public Class CaloTests
 
     Private Function WriteNotes(ByVal strGuid As String, ByVal ParamArray astrPaths() As String) As String
         Dim strNotes As String = Path.Combine(m_strDir, "notes.xml")
-        Dim strXml As String = "<DOC><Postit GUID=""other""><LauncherItem Path=""" & NewFile("other.txt") & """/></Postit><Postit GUID=""" & strGuid & """>"
+        Dim strXml As String = "<DOC><Postit GUID=""other""><LauncherItem Path=""" & UiTest.NewFile(m_strDir, "other.txt") & """/></Postit><Postit GUID=""" & strGuid & """>"
         For Each strPath As String In astrPaths
             strXml &= "<LauncherItem Name=""x"" Path=""" & strPath & """/>"
         Next
@@ -97,7 +91,7 @@ Public Class CaloTests
 
     <Test>
     Public Sub StartWithNote_ListsExistingPathsOfThatNoteOnly()
-        Dim strFile As String = NewFile("a.txt")
+        Dim strFile As String = UiTest.NewFile(m_strDir, "a.txt")
         Dim strFolder As String = Path.Combine(m_strDir, "folder")
         Directory.CreateDirectory(strFolder)
         Dim strNotes As String = WriteNotes("g1", strFile, Path.Combine(m_strDir, "gone.txt"), strFolder)
@@ -107,14 +101,14 @@ Public Class CaloTests
 
     <Test>
     Public Sub StartWithUnknownGuidOrMissingFile_GivesEmptyList()
-        Dim strNotes As String = WriteNotes("g1", NewFile("a.txt"))
+        Dim strNotes As String = WriteNotes("g1", UiTest.NewFile(m_strDir, "a.txt"))
         Assert.That(RunProbe(strNotes, "g2"), [Is].Empty)
         Assert.That(RunProbe(Path.Combine(m_strDir, "none.xml"), "g1"), [Is].Empty)
     End Sub
 
     <Test>
     Public Sub DropOnEmptySpace_RegistersFilesAndFolders()
-        Dim strFile As String = NewFile("a.txt")
+        Dim strFile As String = UiTest.NewFile(m_strDir, "a.txt")
         UiTest.DropOn(m_frm.lvLauncher, New DataObject(DataFormats.FileDrop, New String() {strFile, m_strDir}), New Point(200, 200))
 
         Assert.That(Texts(), [Is].EqualTo("a.txt," & Path.GetFileName(m_strDir)))
@@ -128,7 +122,7 @@ Public Class CaloTests
     Public Sub DropOnItem_StartsItsProgramWithTheFile()
         Dim strOut As String = Path.Combine(m_strDir, "out.txt")
         m_frm.RegistLauncher(UiTest.NewRecorder(m_strDir, strOut), "recorder")
-        Dim strFile As String = NewFile("a.txt")
+        Dim strFile As String = UiTest.NewFile(m_strDir, "a.txt")
 
         UiTest.DropOn(m_frm.lvLauncher, New DataObject(DataFormats.FileDrop, New String() {strFile}), ItemPoint(0))
 
@@ -145,7 +139,7 @@ Public Class CaloTests
         UiTest.WaitForText(strOut)
         Assert.That(File.Exists(strOut), [Is].True)
 
-        Dim strGone As String = NewFile("gone")
+        Dim strGone As String = UiTest.NewFile(m_strDir, "gone")
         m_frm.RegistLauncher(strGone, "gone")
         File.Delete(strGone)
         m_frm.lvLauncher.Items(0).Selected = False
@@ -159,7 +153,7 @@ Public Class CaloTests
     <Test>
     Public Sub CtrlDrag_MovesSelectedItemsBeforeTheTargetOrToTheEnd()
         For Each strName As String In New String() {"A", "B", "C", "D"}
-            m_frm.RegistLauncher(NewFile(strName), strName)
+            m_frm.RegistLauncher(UiTest.NewFile(m_strDir, strName), strName)
         Next
         m_frm.lvLauncher.Items(0).Selected = True
         m_frm.lvLauncher.Items(1).Selected = True
@@ -179,8 +173,8 @@ Public Class CaloTests
 
     <Test>
     Public Sub DragOutInTileView_OffersPathsAndRemovesLostItems()
-        m_frm.RegistLauncher(NewFile("a.txt"), "a.txt")
-        Dim strLost As String = NewFile("b.txt")
+        m_frm.RegistLauncher(UiTest.NewFile(m_strDir, "a.txt"), "a.txt")
+        Dim strLost As String = UiTest.NewFile(m_strDir, "b.txt")
         m_frm.RegistLauncher(strLost, "b.txt")
         m_frm.lvLauncher.Items(0).Selected = True
         Dim frmOther As New frmCalo
@@ -204,8 +198,8 @@ Public Class CaloTests
 
     <Test>
     Public Sub DragOutFromANote_ClosesTheListWhenAnItemIsLost()
-        Dim strLost As String = NewFile("b.txt")
-        Dim strNotes As String = WriteNotes("g1", NewFile("a.txt"), strLost)
+        Dim strLost As String = UiTest.NewFile(m_strDir, "b.txt")
+        Dim strNotes As String = WriteNotes("g1", UiTest.NewFile(m_strDir, "a.txt"), strLost)
         Dim astrOut As String() = RunProbe(strNotes, "g1", strLost)
         Assert.That(astrOut(astrOut.Length - 1), [Is].EqualTo("closed=True"))
     End Sub
@@ -213,7 +207,7 @@ Public Class CaloTests
     <Test>
     Public Sub CtrlA_SelectsAll_AndDeleteRemovesSelected()
         For Each strName As String In New String() {"A", "B", "C"}
-            m_frm.RegistLauncher(NewFile(strName), strName)
+            m_frm.RegistLauncher(UiTest.NewFile(m_strDir, strName), strName)
         Next
         UiTest.Raise(m_frm.lvLauncher, "OnKeyDown", New KeyEventArgs(Keys.Control Or Keys.A))
         Assert.That(m_frm.lvLauncher.SelectedItems.Count, [Is].EqualTo(3))

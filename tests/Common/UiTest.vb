@@ -145,6 +145,13 @@ Public Class UiTest
         Return strDir
     End Function
 
+    ''' <summary>A file strName in strDir that holds its own name.</summary>
+    Public Shared Function NewFile(ByVal strDir As String, ByVal strName As String) As String
+        Dim strPath As String = Path.Combine(strDir, strName)
+        File.WriteAllText(strPath, strName)
+        Return strPath
+    End Function
+
     ''' <summary>A shell script that appends its arguments, one line a call, to strOut.</summary>
     Public Shared Function NewRecorder(ByVal strDir As String, ByVal strOut As String) As String
         Dim strScript As String = Path.Combine(strDir, "recorder.sh")

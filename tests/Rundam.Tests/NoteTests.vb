@@ -12,12 +12,6 @@ Public Class NoteTests
         m_strDir = UiTest.NewTempFolder()
     End Sub
 
-    Private Function NewFile(ByVal strName As String) As String
-        Dim strPath As String = Path.Combine(m_strDir, strName)
-        File.WriteAllText(strPath, strName)
-        Return strPath
-    End Function
-
     Private Function NewImage(ByVal strName As String) As String
         Dim strPath As String = Path.Combine(m_strDir, strName)
         Using bmp As New Bitmap(40, 30), fs As New FileStream(strPath, FileMode.Create)
@@ -61,15 +55,6 @@ Public Class NoteTests
             If frm.GUID = strGuid Then Return frm
         Next
         Return Nothing
-    End Function
-
-    Private Function Shown() As String
-        Dim lst As New List(Of String)
-        For Each frm As frmPostit In m_frmBase.listFrmPostit
-            lst.Add(frm.rtbText.Text)
-        Next
-        lst.Sort()
-        Return String.Join(",", lst.ToArray())
     End Function
 
     Private Function SavedNote(ByVal strGuid As String) As XmlElement
@@ -171,7 +156,7 @@ Public Class NoteTests
     Public Sub TextMode_TypingDropMenuCopyPasteAndLink_AreSavedAndShownAtNextStart()
         Dim frm As frmPostit = NewNote()
         frm.rtbText.SelectedText = "memo "
-        Dim strFile As String = NewFile("a.txt")
+        Dim strFile As String = UiTest.NewFile(m_strDir, "a.txt")
         UiTest.DropOn(frm.rtbText, Files(strFile, m_strDir), New Point(10, 10))
         frm.rtbText.Select(frm.rtbText.TextLength, 0)
         frm.tsmiPIFilePrefixInsert.PerformClick()
@@ -207,7 +192,7 @@ Public Class NoteTests
         Assert.That(frm.pbxPicture.Image.Size, [Is].EqualTo(New Size(40, 30)))
         Assert.That(File.Exists(ImageFile(frm)), [Is].True)
 
-        UiTest.Answer(Sub() UiTest.DropOn(frm.pbxPicture, Files(NewFile("b.txt")), New Point(10, 10)))
+        UiTest.Answer(Sub() UiTest.DropOn(frm.pbxPicture, Files(UiTest.NewFile(m_strDir, "b.txt")), New Point(10, 10)))
         Assert.That(UiTest.Messages, [Is].EqualTo(New String() {"このデータは画像として扱えません。"}))
 
         Clipboard.SetText("x")
@@ -240,12 +225,12 @@ Public Class NoteTests
         Dim strRecorder As String = UiTest.NewRecorder(m_strDir, strOut)
         Dim strFolder As String = Path.Combine(m_strDir, "folder")
         Directory.CreateDirectory(strFolder)
-        UiTest.Answer(Sub() UiTest.DropOn(frm.lvLauncher, Files(strRecorder, NewFile("a"), strFolder, NewFile("b"), NewFile("c"), NewFile("d")), New Point(200, 200)))
+        UiTest.Answer(Sub() UiTest.DropOn(frm.lvLauncher, Files(strRecorder, UiTest.NewFile(m_strDir, "a"), strFolder, UiTest.NewFile(m_strDir, "b"), UiTest.NewFile(m_strDir, "c"), UiTest.NewFile(m_strDir, "d")), New Point(200, 200)))
         Assert.That(UiTest.Messages, [Is].EqualTo(New String() {"このグレードで登録できるアイコン数は5までです。"}))
         Assert.That(Names(frm.lvLauncher), [Is].EqualTo("recorder.sh,a,folder,b,c"))
         Assert.That(SavedItems(frm.GUID), [Is].EqualTo("recorder.sh,a,folder,b,c"))
 
-        Dim strDropped As String = NewFile("x y.txt")
+        Dim strDropped As String = UiTest.NewFile(m_strDir, "x y.txt")
         UiTest.DropOn(frm.lvLauncher, Files(strDropped), ItemPoint(frm.lvLauncher, 0))
         Assert.That(UiTest.WaitForText(strOut), [Is].EqualTo(strDropped))
         File.Delete(strOut)
@@ -289,8 +274,8 @@ Public Class NoteTests
         m_frmBase.frmRundam.Hide()
         Dim frm As frmPostit = NewLauncherNote()
         frm.Location = New Point(50, 50)
-        Dim strLost As String = NewFile("C")
-        UiTest.DropOn(frm.lvLauncher, Files(NewFile("A"), NewFile("B"), strLost, NewFile("D")), New Point(200, 200))
+        Dim strLost As String = UiTest.NewFile(m_strDir, "C")
+        UiTest.DropOn(frm.lvLauncher, Files(UiTest.NewFile(m_strDir, "A"), UiTest.NewFile(m_strDir, "B"), strLost, UiTest.NewFile(m_strDir, "D")), New Point(200, 200))
         frm.lvLauncher.Items(0).Selected = True
         frm.lvLauncher.Items(1).Selected = True
         UiTest.DropOn(frm.lvLauncher, New DataObject(frm.lvLauncher.SelectedItems), ItemPoint(frm.lvLauncher, 3))
@@ -310,8 +295,8 @@ Public Class NoteTests
     <Test>
     Public Sub LaunchCalo_SavesStartsCaloWithNoteFileAndGuid_AndOnExitRemovesLostItems()
         Dim frm As frmPostit = NewLauncherNote()
-        Dim strLost As String = NewFile("b")
-        UiTest.DropOn(frm.lvLauncher, Files(NewFile("a"), strLost), New Point(200, 200))
+        Dim strLost As String = UiTest.NewFile(m_strDir, "b")
+        UiTest.DropOn(frm.lvLauncher, Files(UiTest.NewFile(m_strDir, "a"), strLost), New Point(200, 200))
         File.Delete(strLost)
         frm.rtbText.Text = "before Calo"
         frm.tsmiLaunchCalo.PerformClick()
@@ -456,23 +441,23 @@ Public Class NoteTests
         End Sub
         setCategory(0, 1, "Work")
         Assert.That(frmRundam.cmbxCategoryPostit.Items, [Is].EqualTo(New String() {"", "[Always]", "Work"}))
-        Assert.That(Shown(), [Is].EqualTo("A,B,C"))
+        Assert.That(NoteTexts(), [Is].EqualTo("A,B,C"))
         setCategory(1, 3, "[Always]")
         setCategory(2, 5, "Home")
 
         Note(astrGuid(2)).Left = 33
         frmRundam.cmbxCategoryPostit.SelectedItem = "Work"
-        Assert.That(Shown(), [Is].EqualTo("A,B"))
+        Assert.That(NoteTexts(), [Is].EqualTo("A,B"))
         Assert.That(SavedNote(astrGuid(2)).GetAttribute("Left"), [Is].EqualTo("33"))
         setCategory(0, 2, "Extra")
         Assert.That(frmRundam.cmbxCategoryPostit.Items, [Has].Member("Extra"))
         Assert.That(frmRundam.cmbxCategoryPostit.SelectedItem, [Is].EqualTo("Work"))
-        Assert.That(Shown(), [Is].EqualTo("A,B"))
+        Assert.That(NoteTexts(), [Is].EqualTo("A,B"))
 
         Dim frmA As frmPostit = Note(astrGuid(0))
         OpenMenu(frmA)
         frmA.tsmiSelectAttribute.DropDownItems(0).PerformClick()
-        Assert.That(Shown(), [Is].EqualTo("A,B,C"))
+        Assert.That(NoteTexts(), [Is].EqualTo("A,B,C"))
 
         Dim frmIcon As frmRundamIcon = m_frmBase.frmIcon
         UiTest.Raise(frmIcon.pbxIcon, "OnMouseDown", Mouse(MouseButtons.Right, 5, 5))
@@ -481,7 +466,7 @@ Public Class NoteTests
         For Each tsmi As ToolStripItem In frmIcon.tsmiSelectAttribute.DropDownItems
             If tsmi.Text = "Home" Then tsmi.PerformClick()
         Next
-        Assert.That(Shown(), [Is].EqualTo("B,C"))
+        Assert.That(NoteTexts(), [Is].EqualTo("B,C"))
     End Sub
 
     <Test>
@@ -503,7 +488,7 @@ Public Class NoteTests
         Dim frm As frmPostit = NewLauncherNote()
         UiTest.DropOn(frm.lvLauncher, Files(Path.Combine(m_strDir, "none")), New Point(200, 200))
         Assert.That(frm.lvLauncher.Items.Count, [Is].EqualTo(0))
-        Dim strLost As String = NewFile("a")
+        Dim strLost As String = UiTest.NewFile(m_strDir, "a")
         UiTest.DropOn(frm.lvLauncher, Files(strLost), New Point(200, 200))
         File.Delete(strLost)
         frm.lvLauncher.Items(0).Selected = True

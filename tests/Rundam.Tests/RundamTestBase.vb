@@ -66,6 +66,16 @@ Public MustInherit Class RundamTestBase
         Return xmlDoc
     End Function
 
+    ''' <summary>The texts of the open notes, sorted, joined by commas.</summary>
+    Protected Function NoteTexts() As String
+        Dim lst As New List(Of String)
+        For Each frm As frmPostit In m_frmBase.listFrmPostit
+            lst.Add(frm.rtbText.Text)
+        Next
+        lst.Sort()
+        Return String.Join(",", lst.ToArray())
+    End Function
+
     ''' <summary>A new note made from the settings window, as its button does.</summary>
     Protected Function NewNote() As frmPostit
         Return m_frmBase.NewPostit(m_frmBase.frmRundam)

@@ -2,15 +2,6 @@
 Public Class StartTests
     Inherits RundamTestBase
 
-    Private Function NoteTexts() As String
-        Dim lst As New List(Of String)
-        For Each frm As frmPostit In m_frmBase.listFrmPostit
-            lst.Add(frm.rtbText.Text)
-        Next
-        lst.Sort()
-        Return String.Join(",", lst.ToArray())
-    End Function
-
     <Test>
     Public Sub RundamExe_StartsAndKeepsRunning()
         Dim psi As New ProcessStartInfo("mono", """" & GetType(frmRundamBase).Assembly.Location & """")
