@@ -276,9 +276,9 @@ Public Class frmCalo
             ' 順番が入れ替わらないように、逆順に追加してみた：NG
             For Each strDragged In astrDraggedList
                 ' Dropping onto an item starts that item's path once per dropped file, with the
-                ' file as the argument. Dropping on empty space registers the files instead.
+                ' quoted file as one argument. Dropping on empty space registers the files instead.
                 If lvItemTarget IsNot Nothing Then
-                    Me.LaunchProgram(lvItemTarget.SubItems(1).Text, strDragged)
+                    Me.LaunchProgram(lvItemTarget.SubItems(1).Text, """" & strDragged & """")
                 Else
                     Me.RegistLauncher(strDragged, System.IO.Path.GetFileName(strDragged))
                 End If

@@ -119,14 +119,14 @@ Public Class CaloTests
     End Sub
 
     <Test>
-    Public Sub DropOnItem_StartsItsProgramWithTheFile()
+    Public Sub DropOnItem_StartsItsProgramWithTheFileAsOneArgument()
         Dim strOut As String = Path.Combine(m_strDir, "out.txt")
         m_frm.RegistLauncher(UiTest.NewRecorder(m_strDir, strOut), "recorder")
-        Dim strFile As String = UiTest.NewFile(m_strDir, "a.txt")
+        Dim strFile As String = UiTest.NewFile(m_strDir, "two words.txt")
 
         UiTest.DropOn(m_frm.lvLauncher, New DataObject(DataFormats.FileDrop, New String() {strFile}), ItemPoint(0))
 
-        Assert.That(UiTest.WaitForText(strOut), [Is].EqualTo(strFile))
+        Assert.That(UiTest.WaitForText(strOut), [Is].EqualTo("1 " & strFile))
         Assert.That(Texts(), [Is].EqualTo("recorder"))
     End Sub
 

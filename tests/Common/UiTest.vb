@@ -152,10 +152,10 @@ Public Class UiTest
         Return strPath
     End Function
 
-    ''' <summary>A shell script that appends its arguments, one line a call, to strOut.</summary>
+    ''' <summary>A shell script that appends its argument count and arguments, one line a call, to strOut.</summary>
     Public Shared Function NewRecorder(ByVal strDir As String, ByVal strOut As String) As String
         Dim strScript As String = Path.Combine(strDir, "recorder.sh")
-        File.WriteAllText(strScript, "#!/bin/sh" & vbLf & "echo ""$@"" >> '" & strOut & "'" & vbLf)
+        File.WriteAllText(strScript, "#!/bin/sh" & vbLf & "echo ""$# $@"" >> '" & strOut & "'" & vbLf)
         Process.Start("chmod", "+x " & strScript).WaitForExit()
         Return strScript
     End Function

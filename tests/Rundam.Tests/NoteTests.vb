@@ -232,7 +232,7 @@ Public Class NoteTests
 
         Dim strDropped As String = UiTest.NewFile(m_strDir, "x y.txt")
         UiTest.DropOn(frm.lvLauncher, Files(strDropped), ItemPoint(frm.lvLauncher, 0))
-        Assert.That(UiTest.WaitForText(strOut), [Is].EqualTo(strDropped))
+        Assert.That(UiTest.WaitForText(strOut), [Is].EqualTo("1 " & strDropped))
         File.Delete(strOut)
         frm.lvLauncher.Items(0).Selected = True
         UiTest.Raise(frm.lvLauncher, "OnDoubleClick", EventArgs.Empty)
