@@ -1,4 +1,4 @@
-Imports System.Xml
+﻿Imports System.Xml
 
 Public Class frmRundamBase
 
@@ -864,9 +864,30 @@ Con5:
     Public Sub ShowOption()
         If m_frmOption Is Nothing Then
             m_frmOption = New frmOption
+            ' 隠れたオーナー(左上の135x1)の中央では画面外に出るので、画面の中央に開く
+            m_frmOption.StartPosition = FormStartPosition.CenterScreen
         End If
         If m_frmOption.ShowDialog(Me) = DialogResult.OK Then
-            My.Settings.General_MostFront = m_frmOption.ckbxMostFront.Checked
+            With m_frmOption
+                My.Settings.General_MostFront = .ckbxMostFront.Checked
+                My.Settings.Launcher_NotePad = .ckbxNotePad.Checked
+                My.Settings.Launcher_Calc = .ckbxCalc.Checked
+                My.Settings.Launcher_Dos = .ckbxDos.Checked
+                My.Settings.Launcher_Paint = .ckbxPaint.Checked
+                My.Settings.Postit_Font = .txbPIFont.Text
+                My.Settings.Postit_FontSize = .txbPIFontSize.Text
+                My.Settings.Postit_GEditProgram = .txbPIGraphicEditProgram.Text
+            End With
+            ' 設定画面にも反映する(終了時は設定画面の値が保存される)
+            With m_frmRundam
+                .ckbxNotePad.Checked = My.Settings.Launcher_NotePad
+                .ckbxCalc.Checked = My.Settings.Launcher_Calc
+                .ckbxDos.Checked = My.Settings.Launcher_Dos
+                .ckbxPaint.Checked = My.Settings.Launcher_Paint
+                .txbPIFont.Text = My.Settings.Postit_Font
+                .txbPIFontSize.Text = My.Settings.Postit_FontSize
+                .txbPIGraphicEditProgram.Text = My.Settings.Postit_GEditProgram
+            End With
             m_frmRundam.Init()
         End If
     End Sub

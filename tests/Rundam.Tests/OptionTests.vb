@@ -74,17 +74,31 @@ Public Class OptionTests
     End Function
 
     <Test>
-    Public Sub IconMenu_OpensOwnedDialog_OKSavesAndAppliesMostFront()
+    Public Sub IconMenu_OpensOwnedDialogOnScreen_OKSavesAndAppliesItsSettings()
         Dim frmOwner As Form = Nothing
+        Dim rectDialog As Rectangle
         OpenOption(Sub(frm)
                        frmOwner = frm.Owner
+                       rectDialog = frm.Bounds
                        frm.ckbxMostFront.Checked = True
+                       frm.txbPIFont.Text = "DejaVu Serif"
+                       frm.txbPIFontSize.Text = "11"
+                       frm.ckbxCalc.Checked = True
                        frm.btnOK.PerformClick()
                    End Sub)
         Assert.That(frmOwner, [Is].SameAs(m_frmBase))
-        Assert.That(m_frmBase.frmRundam.TopMost, [Is].True)
+        Assert.That(Screen.PrimaryScreen.Bounds.Contains(rectDialog), [Is].True, rectDialog.ToString())
+        Assert.That(Global.Rundam.My.Settings.Launcher_Calc, [Is].True)
+        With m_frmBase.frmRundam
+            Assert.That(.TopMost, [Is].True)
+            Assert.That(New String() {.txbPIFont.Text, .txbPIFontSize.Text}, [Is].EqualTo(New String() {"DejaVu Serif", "11"}))
+            Assert.That(.ckbxCalc.Checked, [Is].True)
+        End With
+        Assert.That(NewNote().rtbText.Font.Size, [Is].EqualTo(11))
         RestartRundam()
         Assert.That(Global.Rundam.My.Settings.General_MostFront, [Is].True)
+        Assert.That(Global.Rundam.My.Settings.Postit_Font, [Is].EqualTo("DejaVu Serif"))
+        Assert.That(Global.Rundam.My.Settings.Launcher_Calc, [Is].True)
         Assert.That(m_frmBase.frmRundam.TopMost, [Is].True)
     End Sub
 
