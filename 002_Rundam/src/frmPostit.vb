@@ -456,9 +456,11 @@ Partial Public Class frmPostit
 
     ''' <summary>
     ''' Records whether the press was a right press, so the matching MouseUp opens the menu only
-    ''' when both ends of the click were right-button.
+    ''' when both ends of the click were right-button. A press on the text also gives it the
+    ''' keyboard: under Mono a click activates no note, so only the note shown last had it.
     ''' </summary>
     Private Sub rtbText_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles rtbText.MouseDown, pbxPicture.MouseDown, MyBase.MouseDown
+        If sender Is rtbText Then rtbText.Focus()
         If e.Button = MouseButtons.Right Then
             m_bIsMouseDownRight = True
         Else
@@ -1404,6 +1406,8 @@ Partial Public Class frmPostit
     End Sub
 
     Private Sub lvLauncher_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lvLauncher.MouseDown
+        ' rtbText_MouseDown と同じく、クリックでキーボードを受け取る(Ctrl+ドラッグ、名前の変更)
+        lvLauncher.Focus()
         If e.Button = MouseButtons.Right Then
             m_bIsMouseDownRight = True
         Else

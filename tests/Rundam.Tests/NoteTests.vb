@@ -293,6 +293,32 @@ Public Class NoteTests
     End Sub
 
     <Test>
+    Public Sub RestoredNotes_TakeTheRealKeyboardWhereClicked_TextThenCtrlDragInASecondNote()
+        Dim strText As String = NewNote().GUID
+        Dim frmList As frmPostit = NewLauncherNote()
+        UiTest.DropOn(frmList.lvLauncher, Files(UiTest.NewFile(m_strDir, "A"), UiTest.NewFile(m_strDir, "B")), New Point(200, 200))
+        Dim strList As String = frmList.GUID
+        RestartRundam()
+        Note(strText).Location = New Point(600, 100)
+        frmList = Note(strList)
+        frmList.Location = New Point(50, 300)
+        UiTest.Pump(300)
+
+        Dim ptText As Point = Note(strText).rtbText.PointToScreen(New Point(20, 20))
+        UiTest.XDoTool(String.Format("mousemove {0} {1} click 1 sleep 0.3 type hello", ptText.X, ptText.Y))
+        Dim ptEmpty As Point = frmList.lvLauncher.PointToScreen(New Point(300, 200))
+        Dim ptA As Point = frmList.lvLauncher.PointToScreen(ItemPoint(frmList.lvLauncher, 0))
+        Dim ptB As Point = frmList.lvLauncher.PointToScreen(ItemPoint(frmList.lvLauncher, 1))
+        UiTest.XDoTool(String.Format("mousemove {0} {1} click 1 sleep 0.3 keydown ctrl sleep 0.3 mousemove {2} {3} mousedown 1 sleep 0.2 mousemove {4} {5} sleep 0.2 mousemove {6} {7} sleep 0.2 mousemove {8} {9} sleep 0.3 mousemove {10} {11} sleep 0.3 mouseup 1 sleep 0.3 keyup ctrl", _
+                                     ptEmpty.X, ptEmpty.Y, ptB.X, ptB.Y, ptB.X + 6, ptB.Y + 7, ptB.X - 8, ptB.Y + 2, ptA.X + 2, ptA.Y, ptA.X, ptA.Y))
+        Assert.That(Names(frmList.lvLauncher), [Is].EqualTo("B,A"))
+
+        RestartRundam()
+        Assert.That(Note(strText).rtbText.Text, [Is].EqualTo("hello"))
+        Assert.That(SavedItems(strList), [Is].EqualTo("B,A"))
+    End Sub
+
+    <Test>
     Public Sub LaunchCalo_SavesStartsCaloWithNoteFileAndGuid_AndOnExitRemovesLostItems()
         Dim frm As frmPostit = NewLauncherNote()
         Dim strLost As String = UiTest.NewFile(m_strDir, "b")
