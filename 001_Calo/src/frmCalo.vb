@@ -134,9 +134,9 @@ Public Class frmCalo
         Me.m_lvItemTarget = Nothing
 
 #Region " Set DragEventArgs.Effect "
-        ' Only file drops are accepted on entry, with a Link effect. Internal reordering gets its
-        ' effect in DragOver.
-        If e.Data.GetDataPresent(DataFormats.FileDrop) Then
+        ' Only file drops from outside are accepted on entry, with a Link effect; the list's own
+        ' drag-out (m_bIncomming False) is refused. Internal reordering gets its effect in DragOver.
+        If e.Data.GetDataPresent(DataFormats.FileDrop) AndAlso Me.m_bIncomming Then
             ' ListView外部からのファイルドロップ
             e.Effect = DragDropEffects.Link
             ' ListView上にフォーカスする

@@ -197,6 +197,27 @@ Public Class CaloTests
     End Sub
 
     <Test>
+    Public Sub DragOutInTileView_ReleasedOverTheListItself_IsRefused()
+        m_frm.RegistLauncher(UiTest.NewFile(m_strDir, "a.txt"), "a.txt")
+        m_frm.RegistLauncher(UiTest.NewFile(m_strDir, "b.txt"), "b.txt")
+        m_frm.lvLauncher.Items(0).Selected = True
+        Dim lstEffects As New List(Of DragDropEffects)
+        ' Mono ends a drag on the list without a drop, so the drop is raised here as .NET would.
+        AddHandler m_frm.lvLauncher.DragEnter, Sub(sender As Object, e As DragEventArgs)
+                                                     If lstEffects.Count = 0 Then
+                                                         lstEffects.Add(e.Effect)
+                                                         lstEffects.Add(UiTest.DropOn(m_frm.lvLauncher, e.Data, New Point(150, 250)).Effect)
+                                                     End If
+                                               End Sub
+
+        UiTest.MouseDrag(m_frm.lvLauncher.PointToScreen(ItemPoint(0)), m_frm.lvLauncher.PointToScreen(New Point(150, 250)))
+
+        Assert.That(lstEffects, [Is].EqualTo(New DragDropEffects() {DragDropEffects.None, DragDropEffects.None}))
+        Assert.That(Texts(), [Is].EqualTo("a.txt,b.txt"))
+        Assert.That(m_frm.IsDisposed, [Is].False)
+    End Sub
+
+    <Test>
     Public Sub DragOutFromANote_ClosesTheListWhenAnItemIsLost()
         Dim strLost As String = UiTest.NewFile(m_strDir, "b.txt")
         Dim strNotes As String = WriteNotes("g1", UiTest.NewFile(m_strDir, "a.txt"), strLost)
