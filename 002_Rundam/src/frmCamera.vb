@@ -59,6 +59,7 @@ Public Class frmCamera
         frb = Me.Owner
         fpostit = frb.NewPostit(frb.frmRundam)
         If fpostit Is Nothing Then
+            bmpArea.Dispose()
             Return
         End If
         fpostit.ToImageMode()
@@ -112,9 +113,9 @@ Public Class frmCamera
 
     Private Sub btnChangeArea_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnChangeArea.Click
 
-        ' PermitChars allows digits only. Empty text makes CInt throw.
-        If CInt(rtxbWidth.Text) = 0 OrElse _
-            CInt(rtxbHeight.Text) = 0 Then
+        ' PermitChars allows digits only. Val reads an emptied box as 0.
+        If Val(rtxbWidth.Text) = 0 OrElse _
+            Val(rtxbHeight.Text) = 0 Then
 
             MsgBox("1以上の値を入力します。", MsgBoxStyle.Critical, "エラー")
             Exit Sub

@@ -254,20 +254,19 @@ Public Class frmOption
         ' keep their old values after an early exit.
         m_strMainCategory = DirectCast(cbbxMainCategory.SelectedItem, ComboBoxItem).Value
         m_strCategory1 = DirectCast(cbbxCategory1.SelectedItem, ComboBoxItem).Value
+        m_strCategory2 = ""
         'クエリー作成
-        strQuery = "f=" & DirectCast(cbbxMainCategory.SelectedItem, ComboBoxItem).Value
-        strQuery = strQuery & "&c1=" & DirectCast(cbbxCategory1.SelectedItem, ComboBoxItem).Value
+        ' Each category value is percent-encoded as UTF-8, reserved characters such as & and =
+        ' included, e.g. "f=本" becomes "f=%E6%9C%AC".
+        strQuery = "f=" & System.Uri.EscapeDataString(DirectCast(cbbxMainCategory.SelectedItem, ComboBoxItem).Value)
+        strQuery = strQuery & "&c1=" & System.Uri.EscapeDataString(DirectCast(cbbxCategory1.SelectedItem, ComboBoxItem).Value)
         ' Category2 is optional; c2 is added only when that list is enabled and has a selection.
         If cbbxCategory2.Enabled = True Then
             If cbbxCategory2.SelectedIndex <> -1 Then
-                strQuery = strQuery & "&c2=" & DirectCast(cbbxCategory2.SelectedItem, ComboBoxItem).Value
+                strQuery = strQuery & "&c2=" & System.Uri.EscapeDataString(DirectCast(cbbxCategory2.SelectedItem, ComboBoxItem).Value)
                 m_strCategory2 = DirectCast(cbbxCategory2.SelectedItem, ComboBoxItem).Value
             End If
         End If
-
-        ' Non-ASCII category values are percent-encoded as UTF-8 while & and = stay as separators,
-        ' e.g. "f=本" becomes "f=%E6%9C%AC".
-        strQuery = System.Uri.EscapeUriString(strQuery)
 
         Try
             xmlDocDat.XmlResolver = Nothing
@@ -315,15 +314,15 @@ Public Class frmOption
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
 
         ' The display interval must be at least 5 seconds, and the clipboard history must hold at
-        ' least 1 entry.
-        If CInt(rtxbTimer1.Text) < 5 Then
+        ' least 1 entry. Val reads an emptied box as 0.
+        If Val(rtxbTimer1.Text) < 5 Then
             MsgBox("表示間隔は5秒以上を指定します。", MsgBoxStyle.Critical, "警告")
             TabControl1.SelectedTab = TabPageImage
             rtxbTimer1.Focus()
             Exit Sub
         End If
 
-        If CInt(rtxbCBHistory.Text) < 1 Then
+        If Val(rtxbCBHistory.Text) < 1 Then
             MsgBox("履歴数は0以上を指定します。", MsgBoxStyle.Critical, "警告")
             TabControl1.SelectedTab = TabPageClipBoard
             rtxbCBHistory.Focus()

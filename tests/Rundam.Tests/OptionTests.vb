@@ -188,10 +188,13 @@ Public Class OptionTests
                        frm.rtxbCBHistory.Text = "0"
                        UiTest.Answer(Sub() frm.btnOK.PerformClick())
                        lstTabs.Add(frm.TabControl1.SelectedTab.Name)
+                       frm.rtxbTimer1.Text = ""
+                       UiTest.Answer(Sub() frm.btnOK.PerformClick())
+                       lstTabs.Add(frm.TabControl1.SelectedTab.Name)
                        lstTabs.Add(frm.Visible.ToString())
                    End Sub)
-        Assert.That(lstTabs, [Is].EqualTo(New String() {"TabPageImage", "TabPageClipBoard", "True"}))
-        Assert.That(UiTest.Messages, [Is].EqualTo(New String() {"表示間隔は5秒以上を指定します。", "履歴数は0以上を指定します。"}))
+        Assert.That(lstTabs, [Is].EqualTo(New String() {"TabPageImage", "TabPageClipBoard", "TabPageImage", "True"}))
+        Assert.That(UiTest.Messages, [Is].EqualTo(New String() {"表示間隔は5秒以上を指定します。", "履歴数は0以上を指定します。", "表示間隔は5秒以上を指定します。"}))
     End Sub
 
     <Test>

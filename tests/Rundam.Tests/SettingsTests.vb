@@ -205,9 +205,11 @@ Public Class SettingsTests
 
         frmCam.rtxbWidth.Text = "0"
         UiTest.Answer(Sub() frmCam.btnChangeArea.PerformClick())
+        frmCam.rtxbWidth.Text = ""
+        UiTest.Answer(Sub() frmCam.btnChangeArea.PerformClick())
         frmCam.rtxbWidth.Text = CStr(sizeFull.Width + 1)
         UiTest.Answer(Sub() frmCam.btnChangeArea.PerformClick())
-        Assert.That(UiTest.Messages, [Is].EqualTo(New String() {"1以上の値を入力します。", "現在のキャプチャエリア以上の値は設定できません。画面リサイズを使用します。"}))
+        Assert.That(UiTest.Messages, [Is].EqualTo(New String() {"1以上の値を入力します。", "1以上の値を入力します。", "現在のキャプチャエリア以上の値は設定できません。画面リサイズを使用します。"}))
         Assert.That(frmCam.rtxbWidth.Text, [Is].EqualTo(CStr(sizeFull.Width)))
         Assert.That(frmCam.pbxCaptureArea.Size, [Is].EqualTo(sizeFull))
 
