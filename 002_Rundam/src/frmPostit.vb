@@ -338,10 +338,13 @@ Partial Public Class frmPostit
         If System.IO.File.Exists(strFilePath) = False Then
             Return False
         Else
-            ' Loading through a stream that is closed right after leaves the .gif unlocked, so the
-            ' external editor can overwrite it.
+            ' The .gif is copied into a memory stream and closed right after, so the external
+            ' editor can overwrite it; the image keeps the memory stream, which GDI+ reads from later.
             fs = New FileStream(strFilePath, FileMode.Open, FileAccess.Read)
-            pbxPicture.Image = Image.FromStream(fs)
+            Dim ms As New MemoryStream()
+            fs.CopyTo(ms)
+            ms.Position = 0
+            pbxPicture.Image = Image.FromStream(ms)
             fs.Close()
             Return True
         End If
@@ -669,7 +672,7 @@ Partial Public Class frmPostit
         Dim g As Graphics = System.Drawing.Graphics.FromImage(bmp16)
         Dim gBrush As New System.Drawing.SolidBrush(rgb)
         g.FillRectangle(gBrush, g.VisibleClipBounds)
-        tsmi.Image = Image.FromHbitmap(bmp16.GetHbitmap)
+        tsmi.Image = New Bitmap(bmp16)
         bmp16.Dispose()
         g.Dispose()
         gBrush.Dispose()
@@ -1767,7 +1770,7 @@ AtrEnd5:
         sfd.Filter = _
             "gif(*.gif)|*.gif|jpg(*.jpg)|*.jpg|png(*.png)|*.png|tif(*.tif)|*.tif|bmp(*.bmp)|*.bmp|すべてのファイル(*.*)|*.*"
         '[ファイルの種類]ではじめに「すべてのファイル」が選択されているようにする
-        sfd.FilterIndex = 7
+        sfd.FilterIndex = 6
         'タイトルを設定する
         sfd.Title = "プレイリストを外部保存します"
         'ダイアログを表示する前に現在のディレクトリを復元するようにする

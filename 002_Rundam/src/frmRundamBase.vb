@@ -798,6 +798,7 @@ Con5:
             Using fs As New IO.FileStream(strFilePath, IO.FileMode.Create)
                 bmp.Save(fs, Imaging.ImageFormat.Png)
             End Using
+            bmp.Dispose()
         Catch ex As Exception
         End Try
 
