@@ -427,7 +427,7 @@ Public Class frmCalo
     End Sub
 
 
-    Private Sub ListView1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) _
+    Private Sub lvLauncher_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) _
         Handles lvLauncher.KeyDown
 
         Dim lvItem As ListViewItem

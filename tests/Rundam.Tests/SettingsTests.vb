@@ -1,5 +1,5 @@
 ''' <summary>
-''' Issue 5: the settings window (colour areas, presets, tab 2, launcher tab), the colour picker,
+''' The settings window (colour areas, presets, tab 2, launcher tab), the colour picker,
 ''' the camera and hiding/showing all notes, from Rundam's start.
 ''' </summary>
 <TestFixture>
