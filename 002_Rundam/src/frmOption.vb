@@ -258,13 +258,13 @@ Public Class frmOption
         'クエリー作成
         ' Each category value is percent-encoded as UTF-8, reserved characters such as & and =
         ' included, e.g. "f=本" becomes "f=%E6%9C%AC".
-        strQuery = "f=" & System.Uri.EscapeDataString(DirectCast(cbbxMainCategory.SelectedItem, ComboBoxItem).Value)
-        strQuery = strQuery & "&c1=" & System.Uri.EscapeDataString(DirectCast(cbbxCategory1.SelectedItem, ComboBoxItem).Value)
+        strQuery = "f=" & System.Uri.EscapeDataString(m_strMainCategory)
+        strQuery = strQuery & "&c1=" & System.Uri.EscapeDataString(m_strCategory1)
         ' Category2 is optional; c2 is added only when that list is enabled and has a selection.
         If cbbxCategory2.Enabled = True Then
             If cbbxCategory2.SelectedIndex <> -1 Then
-                strQuery = strQuery & "&c2=" & System.Uri.EscapeDataString(DirectCast(cbbxCategory2.SelectedItem, ComboBoxItem).Value)
                 m_strCategory2 = DirectCast(cbbxCategory2.SelectedItem, ComboBoxItem).Value
+                strQuery = strQuery & "&c2=" & System.Uri.EscapeDataString(m_strCategory2)
             End If
         End If
 
