@@ -134,9 +134,9 @@ Public Class frmCalo
         Me.m_lvItemTarget = Nothing
 
 #Region " Set DragEventArgs.Effect "
-        ' Only file drops from outside are accepted on entry, with a Link effect; the list's own
-        ' drag-out (m_bIncomming False) is refused. Internal reordering gets its effect in DragOver.
-        If e.Data.GetDataPresent(DataFormats.FileDrop) AndAlso Me.m_bIncomming Then
+        ' Only file drops are accepted on entry, with a Link effect. Internal reordering gets its
+        ' effect in DragOver.
+        If e.Data.GetDataPresent(DataFormats.FileDrop) Then
             ' ListView外部からのファイルドロップ
             e.Effect = DragDropEffects.Link
             ' ListView上にフォーカスする
@@ -251,6 +251,13 @@ Public Class frmCalo
         End If
 
         Me.TopMost = False
+
+        ' The list's own drag-out (m_bIncomming False) released over the list is refused: nothing
+        ' is registered or launched, and the drop's effect is None.
+        If Not Me.m_bIncomming Then
+            e.Effect = DragDropEffects.None
+            Return
+        End If
 
         Dim lvItemTarget As ListViewItem = Nothing
 

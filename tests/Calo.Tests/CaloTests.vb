@@ -1,11 +1,29 @@
 ''' <summary>
 ''' Started by the tests as "Calo.Tests.exe notes.xml GUID [lost-file]", so that frmCalo reads a
 ''' command line as it does when Rundam starts Calo.exe. Prints each item, then with a third
-''' argument deletes that file, drags the first item out to the desktop and prints whether the
-''' list closed.
+''' argument deletes that file (none for "-"), drags the first item out to DropPoint and prints
+''' whether the list closed. Started as "Calo.Tests.exe target", it is another program under
+''' DropPoint that takes file drops as copies (the only effect Mono offers between processes);
+''' it prints "ready", then the paths dropped on it, and ends.
 ''' </summary>
 Public Class CaloProbe
+    Public Shared ReadOnly DropPoint As New Point(900, 600)
+
     Public Shared Sub Main(ByVal args() As String)
+        If args.Length = 1 Then
+            Dim frmTarget As New Form
+            frmTarget.StartPosition = FormStartPosition.Manual
+            frmTarget.Bounds = New Rectangle(DropPoint.X - 100, DropPoint.Y - 100, 200, 200)
+            frmTarget.AllowDrop = True
+            AddHandler frmTarget.Shown, Sub() Console.WriteLine("ready")
+            AddHandler frmTarget.DragEnter, Sub(sender As Object, e As DragEventArgs) e.Effect = DragDropEffects.Copy
+            AddHandler frmTarget.DragDrop, Sub(sender As Object, e As DragEventArgs)
+                                               Console.WriteLine("dropped=" & String.Join(",", CType(e.Data.GetData(DataFormats.FileDrop), String())))
+                                               frmTarget.BeginInvoke(New MethodInvoker(AddressOf frmTarget.Close))
+                                           End Sub
+            Application.Run(frmTarget)
+            Return
+        End If
         Dim frm As New frmCalo
         frm.Show()
         For Each lvItem As ListViewItem In frm.lvLauncher.Items
@@ -13,9 +31,9 @@ Public Class CaloProbe
         Next
         If args.Length > 2 Then
             frm.lvLauncher.View = View.Tile
-            File.Delete(args(2))
+            If args(2) <> "-" Then File.Delete(args(2))
             Dim rect As Rectangle = frm.lvLauncher.Items(0).Bounds
-            UiTest.MouseDrag(frm.lvLauncher.PointToScreen(New Point(rect.X + 10, rect.Y + 10)), New Point(900, 700))
+            UiTest.MouseDrag(frm.lvLauncher.PointToScreen(New Point(rect.X + 10, rect.Y + 10)), DropPoint)
             Console.WriteLine("closed=" & frm.IsDisposed)
         End If
     End Sub
@@ -56,11 +74,15 @@ Public Class CaloTests
         Return New Point(rect.X + rect.Width \ 2, rect.Y + rect.Height \ 2)
     End Function
 
-    Private Function RunProbe(ByVal ParamArray args() As String) As String()
+    Private Function StartProbe(ByVal ParamArray args() As String) As Process
         Dim psi As New ProcessStartInfo("mono", """" & GetType(CaloProbe).Assembly.Location & """ " & String.Join(" ", args))
         psi.UseShellExecute = False
         psi.RedirectStandardOutput = True
-        Dim p As Process = Process.Start(psi)
+        Return Process.Start(psi)
+    End Function
+
+    Private Function RunProbe(ByVal ParamArray args() As String) As String()
+        Dim p As Process = StartProbe(args)
         Dim strOut As String = p.StandardOutput.ReadToEnd()
         p.WaitForExit()
         Return strOut.Split(New Char() {ControlChars.Lf}, StringSplitOptions.RemoveEmptyEntries)
@@ -202,7 +224,7 @@ Public Class CaloTests
         m_frm.RegistLauncher(UiTest.NewFile(m_strDir, "b.txt"), "b.txt")
         m_frm.lvLauncher.Items(0).Selected = True
         Dim lstEffects As New List(Of DragDropEffects)
-        ' Mono ends a drag on the list without a drop, so the drop is raised here as .NET would.
+        ' Mono may end a drag on the list without a drop, so the drop is raised here as .NET would.
         AddHandler m_frm.lvLauncher.DragEnter, Sub(sender As Object, e As DragEventArgs)
                                                      If lstEffects.Count = 0 Then
                                                          lstEffects.Add(e.Effect)
@@ -212,16 +234,29 @@ Public Class CaloTests
 
         UiTest.MouseDrag(m_frm.lvLauncher.PointToScreen(ItemPoint(0)), m_frm.lvLauncher.PointToScreen(New Point(150, 250)))
 
-        Assert.That(lstEffects, [Is].EqualTo(New DragDropEffects() {DragDropEffects.None, DragDropEffects.None}))
+        Assert.That(lstEffects, [Is].EqualTo(New DragDropEffects() {DragDropEffects.Link, DragDropEffects.None}))
         Assert.That(Texts(), [Is].EqualTo("a.txt,b.txt"))
         Assert.That(m_frm.IsDisposed, [Is].False)
     End Sub
 
     <Test>
-    Public Sub DragOutFromANote_ClosesTheListWhenAnItemIsLost()
+    Public Sub DragOutFromANote_ClosesTheListWhenAnItemIsLostOrTakenByAnotherProgram()
         Dim strLost As String = UiTest.NewFile(m_strDir, "b.txt")
-        Dim strNotes As String = WriteNotes("g1", UiTest.NewFile(m_strDir, "a.txt"), strLost)
+        Dim strTaken As String = UiTest.NewFile(m_strDir, "a.txt")
+        Dim strNotes As String = WriteNotes("g1", strTaken, strLost)
         Dim astrOut As String() = RunProbe(strNotes, "g1", strLost)
+        Assert.That(astrOut(astrOut.Length - 1), [Is].EqualTo("closed=True"))
+
+        UiTest.NewFile(m_strDir, "b.txt")
+        Dim pTarget As Process = StartProbe("target")
+        Try
+            Assert.That(pTarget.StandardOutput.ReadLine(), [Is].EqualTo("ready"))
+            astrOut = RunProbe(strNotes, "g1", "-")
+            pTarget.WaitForExit(5000)
+        Finally
+            If Not pTarget.HasExited Then pTarget.Kill()
+        End Try
+        Assert.That(pTarget.StandardOutput.ReadToEnd().Trim(), [Is].EqualTo("dropped=" & strTaken))
         Assert.That(astrOut(astrOut.Length - 1), [Is].EqualTo("closed=True"))
     End Sub
 

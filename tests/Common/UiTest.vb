@@ -133,10 +133,13 @@ Public Class UiTest
         Pump(200)
     End Sub
 
-    ''' <summary>A real left-button drag of the X pointer between two screen points.</summary>
+    ''' <summary>
+    ''' A real left-button drag of the X pointer between two screen points. As a hand does, it moves
+    ''' on near the start after the drag has begun, before it heads for the end.
+    ''' </summary>
     Public Shared Sub MouseDrag(ByVal ptFrom As Point, ByVal ptTo As Point)
-        XDoTool(String.Format("mousemove {0} {1} sleep 0.2 mousedown 1 sleep 0.2 mousemove {2} {3} sleep 0.2 mousemove {4} {5} sleep 0.2 mousemove {6} {5} sleep 0.2 mouseup 1", _
-                              ptFrom.X, ptFrom.Y, ptFrom.X + 20, ptFrom.Y + 20, ptTo.X, ptTo.Y, ptTo.X + 5))
+        XDoTool(String.Format("mousemove {0} {1} sleep 0.2 mousedown 1 sleep 0.2 mousemove {2} {3} sleep 0.2 mousemove {4} {3} sleep 0.2 mousemove {5} {3} sleep 0.2 mousemove {6} {7} sleep 0.2 mousemove {8} {7} sleep 0.2 mouseup 1", _
+                              ptFrom.X, ptFrom.Y, ptFrom.X + 20, ptFrom.Y + 20, ptFrom.X + 25, ptFrom.X + 30, ptTo.X, ptTo.Y, ptTo.X + 5))
     End Sub
 
     Public Shared Function NewTempFolder() As String
