@@ -247,6 +247,7 @@ Public Class CaloTests
         Dim astrOut As String() = RunProbe(strNotes, "g1", strLost)
         Assert.That(astrOut(astrOut.Length - 1), [Is].EqualTo("closed=True"))
 
+        ' b.txt is back, so only the drop that another program takes can close the list.
         UiTest.NewFile(m_strDir, "b.txt")
         Dim pTarget As Process = StartProbe("target")
         Try
